@@ -251,15 +251,15 @@ Public Class Form1
         '  Check for listeners, 30 devices.
         Call FindLstn(0, dev, result, num_listeners)
 
-        ' The code treats ibcnt as the number of listeners written to result, and reads result(1)
-        ' through result(ibcnt).
+        ' ibcnt counts the listeners written to result, the board itself at result(0) included, so
+        ' the devices are result(1) through result(ibcnt - 1).
         If (ibcnt > 0) Then
             txtAddr.Text = Str(result(1))
             ' The first listener found becomes the current address, so the other buttons target it
             ' without pressing Set.
             addr = result(1)
             txtResults.Text = "Address's found"
-            For i = 1 To ibcnt
+            For i = 1 To ibcnt - 1
                 ' Str puts a leading space before positive numbers, which separates the addresses.
                 ' With listeners at 3 and 5 the text reads "Address's found 3 5".
                 txtResults.Text = txtResults.Text & Str(result(i))

@@ -259,10 +259,11 @@ Public Class Form1
         If ibcnt > 0 Then
             'Size of foundlist is always = maxd 
             'but valid addresses are only in
-            'the first ibcnt locations in array.
+            'the first ibcnt locations in array,
+            'the board itself at location 0.
             txtAddr.Text = Str(foundlist(1))
             txtResults.Text = "Address's found"
-            For i = 1 To ibcnt
+            For i = 1 To ibcnt - 1
                 ' Str puts a leading space before positive numbers, which separates the listed
                 ' addresses, e.g. " 3 5".
                 txtResults.Text = txtResults.Text & Str(foundlist(i))

@@ -327,7 +327,7 @@ Public Class Form1
         If GPIB32Funcs.ibcnt > 0 Then
             txtAddr.Text = Str(addrlist(1))
             txtResults.Text = "Address's found"
-            For i = 1 To GPIB32Funcs.ibcnt
+            For i = 1 To GPIB32Funcs.ibcnt - 1
                 txtResults.Text = txtResults.Text + Str(addrlist(i))
             Next i
         Else
