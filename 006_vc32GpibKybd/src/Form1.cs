@@ -1414,6 +1414,94 @@ namespace vc32_GpibKybd
 			if (txtAddr.Text != "" && int.TryParse(txtAddr.Text, out address)) { Module1.be = address; }
 		}
 
+		/// <summary>
+		/// Looks for listeners at addresses 0 to 30. The board answers at its own address 0 as
+		/// entry 0, so the devices are entries 1 to ibcnt - 1, and the first becomes the address.
+		/// </summary>
+		private void btnFindLstn_Click(object sender, System.EventArgs e) {
+			short[] padlist=new short[32];
+			short[] resultlist=new short[32];
+			for (short i=0; i<=30; i++) padlist[i]=i;
+			padlist[31]=-1;		// NOADDR ends the list
+			reset();
+			Module1.FindLstn(0,padlist,resultlist,31);
+			if (Module1.ibcnt>1) {
+				Module1.be=resultlist[1];
+				txtAddr.Text=Convert.ToString(Module1.be);
+				txtResults.Text="Address's found";
+				for (int i=1; i<Module1.ibcnt; i++) txtResults.Text+=" "+resultlist[i];
+			} else {
+				txtResults.Text="No Address's found";
+			}
+			ErrorCheck();
+		}
+
+		private void btnSendRST_Click(object sender, System.EventArgs e) {
+			reset();
+			Module1.Send(0,(short)Module1.be,"*RST",4,Module1.DABend);
+			if ((int)(Module1.ibsta & 0x8000)!=0) {
+				txtResults.Text="Error Sending *RST";
+			} else {
+				txtResults.Text="*RST sent to device";
+			}
+			ErrorCheck();
+		}
+
+		private void btnSendCLS_Click(object sender, System.EventArgs e) {
+			reset();
+			Module1.Send(0,(short)Module1.be,"*CLS",4,Module1.DABend);
+			if ((int)(Module1.ibsta & 0x8000)!=0) {
+				txtResults.Text="Error Sending *CLS";
+			} else {
+				txtResults.Text="*CLS sent to device";
+			}
+			ErrorCheck();
+		}
+
+		private void btnSPoll_Click(object sender, System.EventArgs e) {
+			short stb;
+			reset();
+			Module1.ReadStatusByte(0,(short)Module1.be,out stb);
+			if ((int)(Module1.ibsta & 0x8000)!=0) {
+				txtResults.Text="Error Serial Poll";
+			} else {
+				txtResults.Text="Serial poll response for device = "+stb;
+			}
+			ErrorCheck();
+		}
+
+		/// <summary>
+		/// Sends the command with the terminators checked under Command Terminators. With Auto
+		/// Query checked, a command holding "?" is read back at once.
+		/// </summary>
+		private void btnSend_Click(object sender, System.EventArgs e) {
+			string cmd=txtSend.Text;
+			if (ckCR.Checked) cmd+="\r";
+			if (ckLF.Checked) cmd+="\n";
+			reset();
+			Module1.Send(0,(short)Module1.be,cmd,cmd.Length,Module1.DABend);
+			if ((int)(Module1.ibsta & 0x8000)!=0) {
+				txtResults.Text="Error Sending Command";
+			} else if (ckAuto.Checked && cmd.IndexOf('?')>=0) {
+				btnRead_Click(btnRead,e);
+			} else {
+				txtResults.Text="Send String => "+cmd;
+			}
+			ErrorCheck();
+		}
+
+		private void btnRead_Click(object sender, System.EventArgs e) {
+			byte[] rd=new byte[256];
+			reset();
+			Module1.Receive(0,(short)Module1.be,rd,rd.Length,Module1.STOPend);
+			if ((int)(Module1.ibsta & 0x8000)!=0) {
+				txtResults.Text="Error Reading";
+			} else {
+				txtResults.Text=System.Text.Encoding.ASCII.GetString(rd,0,Module1.ibcnt);
+			}
+			ErrorCheck();
+		}
+
 		private void btnExit_Click(object sender, System.EventArgs e) {
 			Module1.exit(1);
 		}

@@ -1139,6 +1139,124 @@ namespace vc64_GpibKybd
         }
 
         /// <summary>
+        /// Looks for listeners at addresses 0 to 30. The board answers at its own address 0 as entry
+        /// 0, so the devices are entries 1 to ibcnt - 1, and the first becomes the address.
+        /// </summary>
+        unsafe private void btnFindLstn_Click(object sender, EventArgs e)
+        {
+            short[] padlist = new short[32];
+            short[] resultlist = new short[32];
+            for (short i = 0; i <= 30; i++)
+            {
+                padlist[i] = i;
+            }
+            padlist[31] = -1; // NOADDR ends the list
+            reset();
+            Module1.FindLstn(0, padlist, resultlist, 31);
+            if (*Module1.ibcnt > 1)
+            {
+                Module1.dq = resultlist[1];
+                this.txtAddr.Text = Convert.ToString(Module1.dq);
+                this.txtResults.Text = "Address's found";
+                for (int i = 1; i < *Module1.ibcnt; i++)
+                {
+                    this.txtResults.Text += " " + resultlist[i];
+                }
+            }
+            else
+            {
+                this.txtResults.Text = "No Address's found";
+            }
+            ErrorCheck();
+        }
+
+        unsafe private void btnSendRST_Click(object sender, EventArgs e)
+        {
+            reset();
+            Module1.Send(0, (short)Module1.dq, "*RST", 4, Module1.NLend);
+            if ((*Module1.ibsta & 32768) != 0)
+            {
+                this.txtResults.Text = "Error Sending *RST";
+            }
+            else
+            {
+                this.txtResults.Text = "*RST sent to device";
+            }
+            ErrorCheck();
+        }
+
+        unsafe private void btnSendCLS_Click(object sender, EventArgs e)
+        {
+            reset();
+            Module1.Send(0, (short)Module1.dq, "*CLS", 4, Module1.NLend);
+            if ((*Module1.ibsta & 32768) != 0)
+            {
+                this.txtResults.Text = "Error Sending *CLS";
+            }
+            else
+            {
+                this.txtResults.Text = "*CLS sent to device";
+            }
+            ErrorCheck();
+        }
+
+        unsafe private void btnSPoll_Click(object sender, EventArgs e)
+        {
+            short stb;
+            reset();
+            Module1.ReadStatusByte(0, (short)Module1.dq, out stb);
+            if ((*Module1.ibsta & 32768) != 0)
+            {
+                this.txtResults.Text = "Error Serial Poll";
+            }
+            else
+            {
+                this.txtResults.Text = "Serial poll response for device = " + stb;
+            }
+            ErrorCheck();
+        }
+
+        /// <summary>
+        /// Sends the command, ended by a line feed. With Auto Query checked, a command holding "?"
+        /// is read back at once.
+        /// </summary>
+        unsafe private void btnSend_Click(object sender, EventArgs e)
+        {
+            string cmd = this.txtSend.Text;
+            reset();
+            Module1.Send(0, (short)Module1.dq, cmd, cmd.Length, Module1.NLend);
+            if ((*Module1.ibsta & 32768) != 0)
+            {
+                this.txtResults.Text = "Error Sending Command";
+            }
+            else if (this.ckAuto.Checked && cmd.IndexOf('?') >= 0)
+            {
+                btnRead_Click(this.btnRead, e);
+            }
+            else
+            {
+                this.txtResults.Text = "Send String => " + cmd;
+            }
+            ErrorCheck();
+        }
+
+        unsafe private void btnRead_Click(object sender, EventArgs e)
+        {
+            byte[] rd = new byte[256];
+            reset();
+            Module1.Receive(0, (short)Module1.dq, rd, rd.Length, Module1.STOPend);
+            if ((*Module1.ibsta & 32768) != 0)
+            {
+                this.txtResults.Text = "Error Reading";
+            }
+            else
+            {
+                this.txtResults.Text = System.Text.Encoding.ASCII.GetString(rd, 0, *Module1.ibcnt);
+            }
+            ErrorCheck();
+        }
+
+        /// <summary>
         /// Stores the typed address for the later bus commands. An empty box leaves the previous
         /// address. Non-numeric text throws FormatException and values beyond Int32 throw
         /// OverflowException, with no handling here.

@@ -189,7 +189,8 @@ void Receive(int b, unsigned short addr, char *buf, int count, int termination)
     }
     while (n < count && n < d->len && !stop) {
         buf[n] = d->out[n];
-        stop = termination < 256 && (unsigned char)buf[n++] == termination;
+        stop = termination < 256 && (unsigned char)buf[n] == termination;
+        n++;
     }
     memmove(d->out, d->out + n, d->len -= n);
     finish(c, stop || !d->len ? END : 0, -1, n);
