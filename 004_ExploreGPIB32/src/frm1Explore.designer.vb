@@ -144,7 +144,6 @@ Partial Class frm1Explore
         'cmdVerify
         '
         Me.cmdVerify.BackColor = System.Drawing.SystemColors.Control
-        Me.cmdVerify.Enabled = False
         Me.cmdVerify.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdVerify.Location = New System.Drawing.Point(505, 49)
         Me.cmdVerify.Name = "cmdVerify"
@@ -152,7 +151,6 @@ Partial Class frm1Explore
         Me.cmdVerify.TabIndex = 4
         Me.cmdVerify.Text = "Verify Installation"
         Me.cmdVerify.UseVisualStyleBackColor = False
-        Me.cmdVerify.Visible = False
         '
         'txtProperties
         '

@@ -39,6 +39,18 @@ Public Module Gui
     End Function
 
     ''' <summary>
+    ''' Whether a window (a form, control or message box) whose text is name shows within 20
+    ''' seconds.
+    ''' </summary>
+    Public Function IsShown(ByVal name As String) As Boolean
+        For i = 1 To 100
+            If Xdotool("search --onlyvisible --name ""^" & name & "$""") <> "" Then Return True
+            Threading.Thread.Sleep(200)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Clicks the window (a control or a message box button) whose text is name once it is shown,
     ''' and again until it goes away; False when none shows within 20 seconds.
     ''' </summary>
