@@ -1,8 +1,8 @@
 ''' <summary>
-''' The explorer's jobs, through its own forms, in a GPIBDIR of the test's own, with two simulated
+''' The explorer started through its own forms, in a GPIBDIR of the test's own, with two simulated
 ''' boards: USB2 12C345 (instruments 3, 5 and 702) and LPCI 10A222 (instrument 9).
 ''' </summary>
-Public Class ExplorerTests
+Public MustInherit Class ExplorerRun
     Implements IDisposable
 
     Protected ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
@@ -15,6 +15,7 @@ Public Class ExplorerTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ExploreGPIB32.My.MyProject.Forms.frm3GPIBkybd = Nothing
         ExploreGPIB32.My.MyProject.Forms.frm1Explore = Nothing
         Directory.Delete(folder, True)
     End Sub
@@ -41,6 +42,14 @@ Public Class ExplorerTests
     Protected Shared Function Children(ByVal node As TreeNode) As String()
         Return node.Nodes.Cast(Of TreeNode).Select(Function(child) child.Text).ToArray()
     End Function
+
+End Class
+
+''' <summary>
+''' The explorer's jobs.
+''' </summary>
+Public Class ExplorerTests
+    Inherits ExplorerRun
 
     <Fact>
     Public Sub FirstStartWritesGpibIniAndDrawsTheTree()
@@ -212,16 +221,16 @@ Public Class ExplorerTests
     Public Sub WithoutGpibdirTheProgramSaysSoAndEnds()
         Dim program = Start(GetType(frm1Explore).Assembly.Location, "GPIBDIR", Nothing)
 
-        Assert.True(IsShown("GPIBDIR variable missing"))
-        Assert.True(ClickWhenShown("OK"))
-        Assert.True(Ended(program))
+        Dim shown = IsShown("GPIBDIR variable missing")
+        Dim clicked = ClickWhenShown("OK")
+        Assert.True(Ended(program) And shown And clicked)
     End Sub
 
     <Fact>
     Public Sub ExitEndsTheProgram()
         Dim program = Start(GetType(frm1Explore).Assembly.Location)
 
-        Assert.True(ClickWhenShown("Exit"))
-        Assert.True(Ended(program))
+        Dim clicked = ClickWhenShown("Exit")
+        Assert.True(Ended(program) And clicked)
     End Sub
 End Class

@@ -39,7 +39,7 @@ static class Gui
     /// <summary>Starts the program with mono in its own folder on a new Xvfb display.</summary>
     public static Process Start(string exe)
     {
-        display = Process.Start(new ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24")
+        display = Process.Start(new ProcessStartInfo("Xvfb", "-displayfd 1 -noreset -screen 0 1280x1024x24")
             { UseShellExecute = false, RedirectStandardOutput = true });
         displayName = ":" + display.StandardOutput.ReadLine();
         var info = new ProcessStartInfo("mono", "\"" + exe + "\"")

@@ -143,7 +143,7 @@ public class KeyboardExitTests
     {
         var program = Start(typeof(Form1).Assembly.Location);
 
-        Assert.True(ClickWhenShown("Exit"));
-        Assert.True(Ended(program));
+        bool clicked = ClickWhenShown("Exit");
+        Assert.True(Ended(program) && clicked);
     }
 }

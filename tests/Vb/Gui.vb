@@ -24,9 +24,7 @@ Public Module Gui
     ''' environment changes as name, value pairs (a value of Nothing removes the variable).
     ''' </summary>
     Public Function Start(ByVal exe As String, ByVal ParamArray env() As String) As Process
-        display = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        displayName = ":" & display.StandardOutput.ReadLine()
+        NewDisplay()
         Dim info As New ProcessStartInfo("mono", """" & exe & """") With {
             .UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)}
         info.EnvironmentVariables("MONO_IOMAP") = "all"
@@ -37,6 +35,20 @@ Public Module Gui
         Next
         Return Process.Start(info)
     End Function
+
+    ''' <summary>
+    ''' Starts an Xvfb display of its own, where the helpers below look, and returns its name.
+    ''' </summary>
+    Public Function NewDisplay() As String
+        display = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -noreset -screen 0 1280x1024x24") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        displayName = ":" & display.StandardOutput.ReadLine()
+        Return displayName
+    End Function
+
+    Public Sub CloseDisplay()
+        display.Kill()
+    End Sub
 
     ''' <summary>
     ''' Whether a window (a form, control or message box) whose text is name shows within 20
@@ -72,7 +84,7 @@ Public Module Gui
     Public Function Ended(ByVal program As Process) As Boolean
         Dim done = program.WaitForExit(10000)
         If Not done Then program.Kill()
-        display.Kill()
+        CloseDisplay()
         Return done
     End Function
 

@@ -125,7 +125,7 @@ Public Class KeyboardExitTests
     Public Sub ExitEndsTheProgram()
         Dim program = Start(GetType(Form1).Assembly.Location)
 
-        Assert.True(ClickWhenShown("Exit"))
-        Assert.True(Ended(program))
+        Dim clicked = ClickWhenShown("Exit")
+        Assert.True(Ended(program) And clicked)
     End Sub
 End Class
