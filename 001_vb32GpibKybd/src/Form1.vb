@@ -253,7 +253,7 @@ Public Class Form1
 
         ' ibcnt counts the listeners written to result, the board itself at result(0) included, so
         ' the devices are result(1) through result(ibcnt - 1).
-        If (ibcnt > 0) Then
+        If (ibcnt > 1) Then
             txtAddr.Text = Str(result(1))
             ' The first listener found becomes the current address, so the other buttons target it
             ' without pressing Set.

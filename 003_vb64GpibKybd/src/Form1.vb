@@ -255,8 +255,8 @@ Public Class Form1
         addrlist(31) = &HFFFFS
         Resets()
         FindLstn(0, addrlist, foundlist, maxd)
-        ' ibcnt holds how many listeners FindLstn stored in foundlist.
-        If ibcnt > 0 Then
+        ' ibcnt holds how many listeners FindLstn stored in foundlist, the board itself included.
+        If ibcnt > 1 Then
             'Size of foundlist is always = maxd 
             'but valid addresses are only in
             'the first ibcnt locations in array,

@@ -1059,6 +1059,7 @@ Me.HelpProvider1.HelpNamespace = "GPIBkybd.chm"
 '
 'Timer2
 '
+Me.Timer2.Enabled = True
 Me.Timer2.Interval = 250
 '
 'frm3GPIBkybd

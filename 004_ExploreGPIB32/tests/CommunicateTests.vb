@@ -158,6 +158,26 @@ Public Class CommunicateTests
     End Sub
 
     <Fact>
+    Public Sub TheSrqLampFollowsTheBusWithNoClick()
+        Dim keyboard = Opened()
+        Dim stb As Short
+
+        Trigger(0, 5)
+        Assert.True(TurnsWithinASecond(keyboard.lblSRQ, Color.DarkRed))
+        ReadStatusByte(0, 5, stb)
+        Assert.True(TurnsWithinASecond(keyboard.lblSRQ, Color.Gray))
+    End Sub
+
+    Private Shared Function TurnsWithinASecond(ByVal lamp As Label, ByVal color As Color) As Boolean
+        For i = 1 To 20
+            Application.DoEvents()
+            If lamp.ForeColor = color Then Return True
+            Threading.Thread.Sleep(50)
+        Next
+        Return False
+    End Function
+
+    <Fact>
     Public Sub TimeoutButtonsSetTheCode()
         Dim keyboard = Opened()
         Dim code As Integer

@@ -322,9 +322,9 @@ Public Class Form1
         Resets()
 
         GPIB32Funcs.FindLstn(0, padlist, addrlist, numlist)
-        ' ibcnt holds the number of listeners found. Zero means nothing answered, and txtAddr then
-        ' keeps its old text.
-        If GPIB32Funcs.ibcnt > 0 Then
+        ' ibcnt holds the number of listeners found, the board itself at addrlist(0) included. One
+        ' means no instrument answered, and txtAddr then keeps its old text.
+        If GPIB32Funcs.ibcnt > 1 Then
             txtAddr.Text = Str(addrlist(1))
             txtResults.Text = "Address's found"
             For i = 1 To GPIB32Funcs.ibcnt - 1

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The jobs every Visual Basic keyboard panel (001, 002, 003, 005) offers, clicked on its own
-''' Form1 against the driver stand-in with the default GPIB_SIM: instruments at 3, 5 and 702.
+''' Form1 against the driver stand-in: instruments at 3, 5 and 702 on board 0, and a second card
+''' with none.
 ''' </summary>
 Partial Public Class KeyboardTests
     Implements IDisposable
@@ -8,6 +9,8 @@ Partial Public Class KeyboardTests
     Private ReadOnly form As New Form1()
 
     Public Sub New()
+        ' The driver reads GPIB_SIM at its first call in this process.
+        Environment.SetEnvironmentVariable("GPIB_SIM", "USB2:12C345=3,5,7.02;USB2:12D999=")
         ClearInstruments()
         form.Show()
     End Sub
@@ -49,6 +52,23 @@ Partial Public Class KeyboardTests
         Dim stb As Short
         ReadStatusByte(0, 3, stb)
         Assert.Equal(&H10S, stb)
+
+        ' On an empty bus only the board itself answers. GPIB.INI makes board 0 the empty card at
+        ' the driver's next ibfind.
+        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "GPIB.INI"), "[Board0]" & vbLf & "Serial=12D999" & vbLf)
+        Environment.SetEnvironmentVariable("GPIBDIR", folder)
+        Dim ud As Integer
+        Try
+            ibfind("GPIB0", ud)
+            form.btnFindlstn.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("GPIBDIR", Nothing)
+            ibfind("GPIB0", ud)
+            Directory.Delete(folder, True)
+        End Try
+        Assert.Matches("^(FindLstn: )?No (Address's|devices) found$", form.txtResults.Text)
     End Sub
 
     <Fact>
