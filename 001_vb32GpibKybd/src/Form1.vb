@@ -357,9 +357,10 @@ Public Class Form1
         If (txtAddr.Text = "") Then
             Exit Sub
         Else
-            ' Empty text leaves addr unchanged. Non-numeric text makes CShort throw, and text
-            ' beyond the Short range overflows.
-            addr = CShort(txtAddr.Text)
+            ' Text that is not a whole number in the Short range leaves addr unchanged, as empty
+            ' text does.
+            Dim address As Short
+            If Short.TryParse(txtAddr.Text, address) Then addr = address
         End If
     End Sub
 

@@ -354,9 +354,9 @@ Public Class Form1
 
 
         ResultList(ibcnt) = -1 ' End of list found
-        ' Str puts a leading space before non-negative numbers, so 503 lands in the box as " 503",
-        ' four characters. Set then takes " 5" and "03", giving the same address.
-        txtAddr.Text = Str(ShowAddr)
+        ' LTrim drops the leading space that Str puts before non-negative numbers, so Set reads
+        ' 503 or 1205 by its length.
+        txtAddr.Text = LTrim(Str(ShowAddr))
         ' addr takes the first listed listener even when several are found; the user picks another
         ' with Set. With none found FirstAddr is still 0, so addr becomes 0.
         addr = FirstAddr
@@ -456,7 +456,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        Dim tempaddr As Short
+        Dim tempaddr As Integer
         Dim listener As Short
         Dim real_addr As Short
         Dim secondad, PriAd As Short
@@ -469,7 +469,8 @@ Public Class Form1
 
             FoundFlg = 0
 
-            If tempaddr >= 100 And tempaddr <= 3030 Then
+            ' Secondary addresses run from 00 to 30, so 1250 is out of range.
+            If tempaddr >= 100 And tempaddr <= 3030 And tempaddr Mod 100 <= 30 Then
                 ' The range test uses the numeric value, but the split uses the text length. So
                 ' the number of characters in the box, not the value, picks the branch.
                 lenstr = Len(txtAddr.Text)

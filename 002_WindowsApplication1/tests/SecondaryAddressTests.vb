@@ -28,6 +28,8 @@ Partial Public Class KeyboardTests
         Assert.Equal("New Device address same as Controller's address,  please reenter", form.txtResults.Text)
         SetAddress("3500")
         Assert.Equal("Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", form.txtResults.Text)
+        SetAddress("1250")
+        Assert.Equal("Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", form.txtResults.Text)
     End Sub
 
     <Fact>

@@ -272,9 +272,10 @@ Public Class Form1
             txtResults.Text = "No Address's found"
         End If
         ErrorChecking()
-        ' Runs whether or not a listener was found. When none is, whatever text is in txtAddr
-        ' becomes the address.
-        addr = CShort(txtAddr.Text)
+        ' Runs whether or not a listener was found. When none is, whatever address is in txtAddr
+        ' becomes the address; an empty box or text that is no address leaves addr unchanged.
+        Dim address As Short
+        If Short.TryParse(txtAddr.Text, address) Then addr = address
     End Sub
 
     Private Sub btnSendRST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendRST.Click
@@ -348,9 +349,11 @@ Public Class Form1
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        ' An empty box leaves the current address unchanged.
+        ' An empty box, or text that is not a whole number in the Short range, leaves the current
+        ' address unchanged.
         If txtAddr.Text = "" Then Exit Sub
-        addr = CShort(txtAddr.Text)
+        Dim address As Short
+        If Short.TryParse(txtAddr.Text, address) Then addr = address
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click

@@ -57,7 +57,7 @@ Module Module3
     Msg = Msg & "  " & s & " >, GPIB32Funcs.iberr = " & Str(GPIB32Funcs.iberr)
 
     ' Build iberr information string.
-
+    s = ""
     If (GPIB32Funcs.iberr = 0) Then s = " EDVR <Op System Error>"
     If (GPIB32Funcs.iberr = 1) Then s = " ECIC <Not CIC>"
     If (GPIB32Funcs.iberr = 2) Then s = " ENOL <No Listener>"

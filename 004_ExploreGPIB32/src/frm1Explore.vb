@@ -213,6 +213,7 @@ start:
         Exit Sub
 clearini:
         ClearGPIBini()
+        RebuildFlg = 2
 
         GoTo start
 
@@ -321,7 +322,7 @@ start:
                 If FoundCtlrFlg = 1 And FoundFlg = 0 Then
                     'USB1 found ctlr not in cfg file, add to it if permitted
                     If RebuildFlg = 0 Then
-                        If MessageBox.Show("Do you want to add it?", "Found New USB GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then GoTo FINI
+                        If MessageBox.Show("Do you want to add it?", "Found New USB GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then Continue For
                     End If
                     For J2 = 0 To 15
                         TmpName = "      "
@@ -381,7 +382,7 @@ start:
                 If FoundCtlrFlg = 1 And FoundFlg = 0 Then
                     'USB2 found ctlr not in cfg file, add to it if permitted
                     If RebuildFlg = 0 Then
-                        If MessageBox.Show("Do you want to add it?", "Found New USB2 GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then GoTo FINI
+                        If MessageBox.Show("Do you want to add it?", "Found New USB2 GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then Continue For
                     End If
                     For J2 = 0 To 15
                         TmpName = "        "
@@ -436,7 +437,7 @@ start:
                 If FoundCtlrFlg = 1 And FoundFlg = 0 Then
                     'found ctlr not in cfg file, add to it if permitted
                     If RebuildFlg = 0 Then
-                        If MessageBox.Show("Do you want to add it?", "Found New LPCI GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then GoTo FINI
+                        If MessageBox.Show("Do you want to add it?", "Found New LPCI GPIB Ctlr not in the Configuration File", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Hand) <> Windows.Forms.DialogResult.Yes Then Continue For
                     End If
                     For J2 = 0 To 15
                         TmpName = "      "

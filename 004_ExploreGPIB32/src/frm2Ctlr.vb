@@ -97,9 +97,9 @@ Public Class frm2Ctlr
 
         ' Initialize based on BD
         Call Ibask(1, BD, 3, vtmo)
-        ' Inverse of the TMO handler: a stored 7 selects "10ms" at index 1. Values below 6 select
+        ' Inverse of the TMO handler: a stored 7 selects "10ms" at index 1. Values below 7 select
         ' nothing and vtmo keeps the stored value; values above 17 are beyond the list.
-        If vtmo >= 6 Then comboxTMO.SelectedIndex = vtmo - 6
+        If vtmo >= 7 Then comboxTMO.SelectedIndex = vtmo - 6
 
         ' Initialize Timing combo box
         comboxTiming.Items.Insert(0, "2usec")

@@ -368,6 +368,7 @@ Public Class frm3GPIBkybd
                         FoundFlg = 1
                     End If
                 Else
+                    Ladd = Devlist(i)
                     tempdev = tempdev & Str(Devlist(i)) & " "
                     Devpslist(i) = Devlist(i)
                     If i = 0 Then
@@ -390,6 +391,7 @@ Public Class frm3GPIBkybd
                     txtResults.Text = txtResults.Text & NL & "Multiple devices found! Enter correct device address and press SET button."
                 Case 1
                     txtResults.Text = "FindLstn: Found" & Str(GPIB32Funcs.ibcnt) & " device at address = " & tempdev
+                    If ud <> 0 Then GPIB32Funcs.ibonl(ud, 0) ' take old id offline, if any
                     ud = GPIB32Funcs.ibdev(BD, Ladd, Madd, vtmo, 1, eos, ud)
                 Case 0
                     Beep()
@@ -407,7 +409,7 @@ Public Class frm3GPIBkybd
             Devpslist(FoundNum) = 3131
         End If
         ' Setting txtAddr fires txtAddr_TextChanged, which enables Set.
-        txtAddr.Text = Str(foundpsdev)
+        txtAddr.Text = LTrim(Str(foundpsdev))
         Device = Val(txtAddr.Text)
         addr = founddev
         psaddr = foundpsdev
@@ -724,7 +726,7 @@ Public Class frm3GPIBkybd
         Dim PriAddr, SecAddr, Tlen As Short
         txtError.Visible = False
         Dim drdy As Short
-        Dim InTemp As Short
+        Dim InTemp As Integer
         InTemp = Val(txtAddr.Text)
         ' This check runs before the range test. Non-numeric text gives Val 0, which clashes with
         ' a controller at address 0.
@@ -737,7 +739,8 @@ Public Class frm3GPIBkybd
         ' to run until a Set succeeds. The controller-address clash above keeps the previous
         ' FoundFlg.
         FoundFlg = 0
-        If InTemp >= 100 And InTemp <= 3030 Then  ' if secondary address
+        ' Secondary addresses run from 00 to 30, so 1250 is out of range.
+        If InTemp >= 100 And InTemp <= 3030 And InTemp Mod 100 <= 30 Then  ' if secondary address
             ' The old descriptor goes offline before ibdev below opens one for the new address.
             If ud <> 0 Then GPIB32Funcs.ibonl(ud, 0) ' take old id offline, if any
             'get primary address
@@ -794,7 +797,7 @@ lbl1:
     ' -----------------------------------------------------------------------------------
 
     Private Sub cmdSetCtlr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSetCtlr.Click
-        Dim tctlrAddr As Short
+        Dim tctlrAddr As Integer
         tctlrAddr = Val(txtCtlrAddr.Text)
         combCmd.Text = ""
         txtError.Visible = False
@@ -998,7 +1001,7 @@ lbl1:
                         ' Poll and Find RQS look for.
                         Devlist(1) = -1
                     End If
-                    txtAddr.Text = Str(psaddr)
+                    txtAddr.Text = LTrim(Str(psaddr))
                     cmdSetCtlr.Enabled = True
                     cmdSet.Enabled = True
                     cmdSend.Enabled = True

@@ -35,7 +35,7 @@ Public Class CommunicateTests
         Assert.True(keyboard.ckRen.Checked And keyboard.RadioButton4.Checked And keyboard.cmdSend.Enabled And keyboard.cmdAllPoll.Enabled)
         Assert.Equal("FindLstn: Found 3 devices at addresses =  3  5  702 " & vbCrLf &
                      "Multiple devices found! Enter correct device address and press SET button.", keyboard.txtResults.Text)
-        Assert.Equal(" 3", keyboard.txtAddr.Text)
+        Assert.Equal("3", keyboard.txtAddr.Text)
         keyboard.ckAutoQuery.Checked = False
         keyboard.combCmd.Text = "HELLO?"
         keyboard.cmdSend.PerformClick()
@@ -48,7 +48,7 @@ Public Class CommunicateTests
     Public Sub OpenedOnAnInstrumentTalksToIt()
         Dim keyboard = Opened(2)
 
-        Assert.Equal(" 702", keyboard.txtAddr.Text)
+        Assert.Equal("702", keyboard.txtAddr.Text)
         keyboard.combCmd.Text = "HELLO?"
         keyboard.cmdSend.PerformClick()
         Assert.Equal("HELLO?", keyboard.txtResults.Text)
@@ -95,6 +95,10 @@ Public Class CommunicateTests
         SetDevice(keyboard, "12")
         Assert.Equal("Device not present at address  12.  Check device address and retry", keyboard.txtResults.Text)
         SetDevice(keyboard, "3500")
+        Assert.Equal("Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", keyboard.txtResults.Text)
+        SetDevice(keyboard, "1250")
+        Assert.Equal("Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", keyboard.txtResults.Text)
+        SetDevice(keyboard, "99999")
         Assert.Equal("Device Address outside of 0 to 30 or 100 to 3030 range, please reenter", keyboard.txtResults.Text)
     End Sub
 

@@ -77,6 +77,16 @@ Public Class ExplorerTests
         End Using
         Assert.Equal({"12C345", "1"}, {Stored(0, "Serial"), Stored(0, "1000")})
         Assert.Equal({"GPIB1", "10A222", "1"}, {Stored(1, "Name"), Stored(1, "Serial"), Stored(1, "1000")})
+
+        ' Declining a new board still matches the boards found after it.
+        text = File.ReadAllText(ini)
+        File.WriteAllText(ini, text.Substring(text.IndexOf("[Board1]")))
+        Using dialogs = New Dialogs().Answer(DialogResult.No).Answer(DialogResult.OK)
+            Dim main = Started()
+            Assert.Equal({"Found New USB2 GPIB Ctlr not in the Configuration File", "GPIB0 missing"}, dialogs.Captions)
+            Assert.Equal({"GPIB1"}, Children(main.treeGPIB.Nodes(0)))
+        End Using
+        Assert.Equal("1", Stored(1, "1000"))
     End Sub
 
     <Fact>

@@ -334,9 +334,10 @@ Public Class Form1
             txtResults.Text = "No Address's found"
         End If
         ErrorChecking()
-        ' The text is converted to Short implicitly. Str adds a leading space (Str(5) gives " 5"),
-        ' and the conversion still gives 5. If txtAddr is empty, the conversion throws.
-        addr = txtAddr.Text
+        ' Str adds a leading space (Str(5) gives " 5"), and TryParse still gives 5. An empty box,
+        ' or text that is no address, leaves addr unchanged.
+        Dim address As Short
+        If Short.TryParse(txtAddr.Text, address) Then addr = address
     End Sub
 
     Private Sub btnSendRST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendRST.Click
@@ -420,10 +421,11 @@ Public Class Form1
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        ' An empty box leaves addr unchanged. Non-numeric text, or a value outside the Short
-        ' range, throws on conversion.
+        ' An empty box leaves addr unchanged, as does non-numeric text or a value outside the
+        ' Short range.
         If txtAddr.Text = "" Then Exit Sub
-        addr = txtAddr.Text
+        Dim address As Short
+        If Short.TryParse(txtAddr.Text, address) Then addr = address
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click

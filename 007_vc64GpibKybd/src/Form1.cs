@@ -1257,15 +1257,15 @@ namespace vc64_GpibKybd
         }
 
         /// <summary>
-        /// Stores the typed address for the later bus commands. An empty box leaves the previous
-        /// address. Non-numeric text throws FormatException and values beyond Int32 throw
-        /// OverflowException, with no handling here.
+        /// Stores the typed address for the later bus commands. An empty box, non-numeric text or
+        /// a value beyond Int32 leaves the previous address.
         /// </summary>
         private void btnSet_Click(object sender, EventArgs e)
         {
-            if (this.txtAddr.Text != "")
+            int address;
+            if (this.txtAddr.Text != "" && int.TryParse(this.txtAddr.Text, out address))
             {
-                Module1.dq=Convert.ToInt32(this.txtAddr.Text); //int type
+                Module1.dq=address; //int type
             }
 
         }

@@ -125,6 +125,17 @@ public partial class KeyboardTests : IDisposable
     }
 
     [Fact]
+    public void SetKeepsTheAddressForTextThatIsNoAddress()
+    {
+        SetAddress("5");
+        SetAddress("abc");
+        SetAddress("99999999999");
+        SendCommand("HELLO?", true);
+
+        Assert.Equal("HELLO?", Results.TrimEnd('\n'));
+    }
+
+    [Fact]
     public void SendWithNoListenerShowsEnol()
     {
         SetAddress("9");

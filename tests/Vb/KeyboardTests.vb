@@ -53,8 +53,8 @@ Partial Public Class KeyboardTests
         ReadStatusByte(0, 3, stb)
         Assert.Equal(&H10S, stb)
 
-        ' On an empty bus only the board itself answers. GPIB.INI makes board 0 the empty card at
-        ' the driver's next ibfind.
+        ' On an empty bus only the board itself answers; the address box is empty as at a fresh
+        ' start. GPIB.INI makes board 0 the empty card at the driver's next ibfind.
         Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(folder)
         File.WriteAllText(Path.Combine(folder, "GPIB.INI"), "[Board0]" & vbLf & "Serial=12D999" & vbLf)
@@ -62,6 +62,7 @@ Partial Public Class KeyboardTests
         Dim ud As Integer
         Try
             ibfind("GPIB0", ud)
+            form.txtAddr.Text = ""
             form.btnFindlstn.PerformClick()
         Finally
             Environment.SetEnvironmentVariable("GPIBDIR", Nothing)
@@ -126,6 +127,16 @@ Partial Public Class KeyboardTests
         Assert.Equal("Error Reading", form.txtResults.Text)
         Assert.True(Lit(form.ibstaERR) And Lit(form.ibstaTIMO) And Lit(form.iberrEABO))
         Assert.False(Lit(form.ibstaEND))
+    End Sub
+
+    <Fact>
+    Public Sub SetKeepsTheAddressForTextThatIsNoAddress()
+        SetAddress("5")
+        SetAddress("abc")
+        SetAddress("99999")
+        SendCommand("HELLO?", True)
+
+        Assert.Equal("HELLO?" & vbLf, form.txtResults.Text)
     End Sub
 
     <Fact>
