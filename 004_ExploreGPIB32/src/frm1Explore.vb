@@ -115,6 +115,7 @@ start:
                                 RebuildFlg = 1
                                 GoTo clearini
                             End If
+                            GoTo inifull
                         End If
                     End If
 
@@ -145,6 +146,7 @@ start:
                                 RebuildFlg = 1
                                 GoTo clearini
                             End If
+                            GoTo inifull
                         End If
                     End If
 
@@ -175,11 +177,14 @@ start:
                                 RebuildFlg = 1
                                 GoTo clearini
                             End If
+                            GoTo inifull
                         End If
                     End If
 
                 Next I
 
+' Reached when GPIB.INI is full and the user keeps it; the cards not yet found are left out.
+inifull:
                 If FoundCtlrFlg = 0 Then
                     'no controllers found to add
                     MessageBox.Show("Check connections and re-run this program to create the GPIB.INI file", "No GPIB Controllers found", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -304,7 +309,7 @@ start:
             If err = 1 And Sn <> "       " Then
                 model = "488-USB1"
                 CardSn = Sn
-                FileSn = "      "
+                FileSn = "       "
                 FoundCtlrFlg = 1
                 FoundFlg = 0
                 For j = 0 To 15
@@ -657,12 +662,12 @@ FINI:
         addrlist(30) = -1
         GPIB32Funcs.FindLstn(BD, addrlist, Devlist, MaxDevs)
         If (GPIB32Funcs.ibsta And 32768) Then
-            If ((GPIB32Funcs.iberr And -1) Or (GPIB32Funcs.iberr And -1)) = 0 Then
-                Call gpiberr("FindLstn error")
-                txtError.Text = RetMsg
-                txtError.Visible = True
-                Exit Sub
-            End If
+            Call gpiberr("FindLstn error")
+            txtError.Text = RetMsg
+            txtError.Visible = True
+            ' No listeners are listed for this board.
+            FoundNum = 0
+            Exit Sub
         End If
         FindStr = ""
         ' ibcnt is the number of listeners found. FoundNum keeps it for RefreshTree, and

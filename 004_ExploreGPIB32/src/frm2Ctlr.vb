@@ -351,11 +351,10 @@ Public Class frm2Ctlr
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         Dim vtiming As Integer
 
-        ' NameChgFlg is cleared right after UpdateFile, so the save block below runs only when
-        ' ChangeFlg is set; UpdateFile calls Ibsave itself on the paths that change data.
+        ' As in OK, UpdateFile runs before the Ibconfig writes, and the save block below then
+        ' reloads the configuration.
         If NameChgFlg = 1 Then
             Call UpdateFile()
-            NameChgFlg = 0
             frm1Explore.RefreshFlg = 1
         End If
 

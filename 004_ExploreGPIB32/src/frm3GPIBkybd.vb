@@ -346,7 +346,7 @@ Public Class frm3GPIBkybd
         addrlist(30) = -1
         GPIB32Funcs.FindLstn(BD, addrlist, Devlist, limit)
         txtResults.Text = ""
-        If ((GPIB32Funcs.ibsta And &H8000) <> 0) And ((GPIB32Funcs.iberr And (-1)) Or (GPIB32Funcs.iberr And (-1))) = 0 Then
+        If (GPIB32Funcs.ibsta And &H8000) <> 0 Then
             gpiberr("FindLstn error")
             txtError.Text = RetMsg
             txtError.Visible = True
@@ -1204,7 +1204,7 @@ lbl1:
         ElseIf FoundFlg = 1 Then
             ' The device descriptor gets the same timeout code, but only once a device is set. The
             ' board timeout above always changes.
-            GPIB32Funcs.ibconfig(ud, &H18, vtmo)
+            GPIB32Funcs.ibconfig(ud, 3, vtmo)
         End If
         GPIBSignals()
     End Sub
