@@ -1378,9 +1378,9 @@ namespace vc32_GpibKybd
 		private void btnDevClr_Click(object sender, System.EventArgs e) {
 			// send Device Clear
 			reset();
-			// Module1.be is the address stored by btnSet_Click, narrowed to short. If Set was
-			// never used, it is whatever Module1.be holds at startup.
-			Module1.DevClear(0,(short)Module1.be);
+			// Module1.addr is the address stored by btnSet_Click, narrowed to short. If Set was
+			// never used, it is whatever Module1.addr holds at startup.
+			Module1.DevClear(0,(short)Module1.addr);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
   			txtResults.Text="Error with Device Clear";
 			} else {
@@ -1393,7 +1393,7 @@ namespace vc32_GpibKybd
 			reset();
 			// Same board and address as Dev Clear. Only ibsta is checked for the result text, and
 			// the full breakdown comes from ErrorCheck.
-			Module1.Trigger(0,(short)Module1.be);
+			Module1.Trigger(0,(short)Module1.addr);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending Trigger to device";
 			} else {
@@ -1408,10 +1408,10 @@ namespace vc32_GpibKybd
 		/// </summary>
 		private void btnSet_Click(object sender, System.EventArgs e) {
 			int address;
-			// Empty or non-numeric text leaves Module1.be unchanged and shows no message. TryParse
+			// Empty or non-numeric text leaves Module1.addr unchanged and shows no message. TryParse
 			// accepts leading and trailing white space, so "5" followed by a newline in this
 			// multiline box still gives 5. The value is not range-checked before it is stored.
-			if (txtAddr.Text != "" && int.TryParse(txtAddr.Text, out address)) { Module1.be = address; }
+			if (txtAddr.Text != "" && int.TryParse(txtAddr.Text, out address)) { Module1.addr = address; }
 		}
 
 		/// <summary>
@@ -1426,8 +1426,8 @@ namespace vc32_GpibKybd
 			reset();
 			Module1.FindLstn(0,padlist,resultlist,31);
 			if (Module1.ibcnt>1) {
-				Module1.be=resultlist[1];
-				txtAddr.Text=Convert.ToString(Module1.be);
+				Module1.addr=resultlist[1];
+				txtAddr.Text=Convert.ToString(Module1.addr);
 				txtResults.Text="Address's found";
 				for (int i=1; i<Module1.ibcnt; i++) txtResults.Text+=" "+resultlist[i];
 			} else {
@@ -1438,7 +1438,7 @@ namespace vc32_GpibKybd
 
 		private void btnSendRST_Click(object sender, System.EventArgs e) {
 			reset();
-			Module1.Send(0,(short)Module1.be,"*RST",4,Module1.DABend);
+			Module1.Send(0,(short)Module1.addr,"*RST",4,Module1.DABend);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending *RST";
 			} else {
@@ -1449,7 +1449,7 @@ namespace vc32_GpibKybd
 
 		private void btnSendCLS_Click(object sender, System.EventArgs e) {
 			reset();
-			Module1.Send(0,(short)Module1.be,"*CLS",4,Module1.DABend);
+			Module1.Send(0,(short)Module1.addr,"*CLS",4,Module1.DABend);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending *CLS";
 			} else {
@@ -1461,7 +1461,7 @@ namespace vc32_GpibKybd
 		private void btnSPoll_Click(object sender, System.EventArgs e) {
 			short stb;
 			reset();
-			Module1.ReadStatusByte(0,(short)Module1.be,out stb);
+			Module1.ReadStatusByte(0,(short)Module1.addr,out stb);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Serial Poll";
 			} else {
@@ -1479,7 +1479,7 @@ namespace vc32_GpibKybd
 			if (ckCR.Checked) cmd+="\r";
 			if (ckLF.Checked) cmd+="\n";
 			reset();
-			Module1.Send(0,(short)Module1.be,cmd,cmd.Length,Module1.DABend);
+			Module1.Send(0,(short)Module1.addr,cmd,cmd.Length,Module1.DABend);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending Command";
 			} else if (ckAuto.Checked && cmd.IndexOf('?')>=0) {
@@ -1493,7 +1493,7 @@ namespace vc32_GpibKybd
 		private void btnRead_Click(object sender, System.EventArgs e) {
 			byte[] rd=new byte[256];
 			reset();
-			Module1.Receive(0,(short)Module1.be,rd,rd.Length,Module1.STOPend);
+			Module1.Receive(0,(short)Module1.addr,rd,rd.Length,Module1.STOPend);
 			if ((int)(Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Reading";
 			} else {

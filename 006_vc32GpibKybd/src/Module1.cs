@@ -3,13 +3,13 @@ using System.Runtime.InteropServices;
 namespace vc32_GpibKybd
 {
 	/// <summary>
-	/// Binds the GPIB driver, gpib-32.dll. be is the device address that btnSet stores; ibsta,
+	/// Binds the GPIB driver, gpib-32.dll. addr is the device address that btnSet stores; ibsta,
 	/// iberr and ibcnt read the status of the last call.
 	/// </summary>
 	public class Module1 {
 		public const int DABend=2;		// EOI with the last byte sent
 		public const int STOPend=0x100;	// a read stops at EOI only
-		public static int be;
+		public static int addr;
 
 		public static int ibsta { get { return ThreadIbsta(); } }
 		public static int iberr { get { return ThreadIberr(); } }

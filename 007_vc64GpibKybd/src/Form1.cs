@@ -809,7 +809,7 @@ namespace vc64_GpibKybd
         }
 
         /// <summary>
-        /// Pulses interface clear on board 0. It needs no device address, so Module1.dq is not
+        /// Pulses interface clear on board 0. It needs no device address, so Module1.addr is not
         /// used.
         /// </summary>
         private void btnSendIFC_Click_1(object sender, EventArgs e)
@@ -1100,14 +1100,14 @@ namespace vc64_GpibKybd
 
 
         /// <summary>
-        /// Device Clear goes to board 0 at the address in Module1.dq. The result text is chosen
+        /// Device Clear goes to board 0 at the address in Module1.addr. The result text is chosen
         /// from the ERR bit alone, before ErrorCheck shows the detail.
         /// </summary>
         unsafe private void btnDevClr_Click(object sender, EventArgs e)
         {
             reset();
-            // The cast keeps only the low 16 bits of dq. An entry of 70000 would address 4464.
-            Module1.DevClear(0, (short)Module1.dq);
+            // The cast keeps only the low 16 bits of addr. An entry of 70000 would address 4464.
+            Module1.DevClear(0, (short)Module1.addr);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error with Device Clear";
@@ -1120,13 +1120,13 @@ namespace vc64_GpibKybd
         }
 
         /// <summary>
-        /// Same pattern as Device Clear. Reset, send to Module1.dq on board 0, report from the ERR
+        /// Same pattern as Device Clear. Reset, send to Module1.addr on board 0, report from the ERR
         /// bit, then show all bits.
         /// </summary>
         unsafe private void btnTrigger_Click(object sender, EventArgs e)
         {
             reset();
-            Module1.Trigger(0, (short)Module1.dq);
+            Module1.Trigger(0, (short)Module1.addr);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Sending Trigger to device";
@@ -1155,8 +1155,8 @@ namespace vc64_GpibKybd
             Module1.FindLstn(0, padlist, resultlist, 31);
             if (*Module1.ibcnt > 1)
             {
-                Module1.dq = resultlist[1];
-                this.txtAddr.Text = Convert.ToString(Module1.dq);
+                Module1.addr = resultlist[1];
+                this.txtAddr.Text = Convert.ToString(Module1.addr);
                 this.txtResults.Text = "Address's found";
                 for (int i = 1; i < *Module1.ibcnt; i++)
                 {
@@ -1173,7 +1173,7 @@ namespace vc64_GpibKybd
         unsafe private void btnSendRST_Click(object sender, EventArgs e)
         {
             reset();
-            Module1.Send(0, (short)Module1.dq, "*RST", 4, Module1.NLend);
+            Module1.Send(0, (short)Module1.addr, "*RST", 4, Module1.NLend);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Sending *RST";
@@ -1188,7 +1188,7 @@ namespace vc64_GpibKybd
         unsafe private void btnSendCLS_Click(object sender, EventArgs e)
         {
             reset();
-            Module1.Send(0, (short)Module1.dq, "*CLS", 4, Module1.NLend);
+            Module1.Send(0, (short)Module1.addr, "*CLS", 4, Module1.NLend);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Sending *CLS";
@@ -1204,7 +1204,7 @@ namespace vc64_GpibKybd
         {
             short stb;
             reset();
-            Module1.ReadStatusByte(0, (short)Module1.dq, out stb);
+            Module1.ReadStatusByte(0, (short)Module1.addr, out stb);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Serial Poll";
@@ -1224,7 +1224,7 @@ namespace vc64_GpibKybd
         {
             string cmd = this.txtSend.Text;
             reset();
-            Module1.Send(0, (short)Module1.dq, cmd, cmd.Length, Module1.NLend);
+            Module1.Send(0, (short)Module1.addr, cmd, cmd.Length, Module1.NLend);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Sending Command";
@@ -1244,7 +1244,7 @@ namespace vc64_GpibKybd
         {
             byte[] rd = new byte[256];
             reset();
-            Module1.Receive(0, (short)Module1.dq, rd, rd.Length, Module1.STOPend);
+            Module1.Receive(0, (short)Module1.addr, rd, rd.Length, Module1.STOPend);
             if ((*Module1.ibsta & 32768) != 0)
             {
                 this.txtResults.Text = "Error Reading";
@@ -1265,7 +1265,7 @@ namespace vc64_GpibKybd
             int address;
             if (this.txtAddr.Text != "" && int.TryParse(this.txtAddr.Text, out address))
             {
-                Module1.dq=address; //int type
+                Module1.addr=address; //int type
             }
 
         }

@@ -3,14 +3,14 @@ using System.Runtime.InteropServices;
 namespace vc64_GpibKybd
 {
     /// <summary>
-    /// Binds the GPIB driver, gpib-32.dll. dq is the device address that btnSet stores; ibsta,
+    /// Binds the GPIB driver, gpib-32.dll. addr is the device address that btnSet stores; ibsta,
     /// iberr and ibcnt point at the status of the last call, read afresh each time they are taken.
     /// </summary>
     public static unsafe class Module1
     {
         public const int NLend = 1;         // a line feed with EOI ends what is sent
         public const int STOPend = 0x100;   // a read stops at EOI only
-        public static int dq;
+        public static int addr;
         private static readonly int* status = (int*)Marshal.AllocHGlobal(3 * sizeof(int));
 
         public static int* ibsta
