@@ -1193,7 +1193,7 @@ namespace vc32_GpibKybd
 			// Board index 0. The result texts below name it GPIB0.
 			Module1.SendIFC(0);
 			// Reads ibsta straight after the call, before anything else can replace it.
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
   			txtResults.Text="Error sending IFC to GPIB0";
 			} else {
 				txtResults.Text="IFC sent to GPIB0";
@@ -1211,7 +1211,7 @@ namespace vc32_GpibKybd
 			txtIbsta.Text=Convert.ToString(Module1.ibsta);
 			txtIberr.Text=Convert.ToString(Module1.iberr);
 			// Set Ibsta variables
-			if ((int)(Module1.ibsta & 0x8000)!=0) {					// ERR HIGH
+			if ((Module1.ibsta & 0x8000)!=0) {					// ERR HIGH
 				ibstaERR.ForeColor=Color.Black;
 				// An iberr of 0 lights EDVR, so 0 here counts as a code and not as "no error".
 				// Values with no label (8, 9, 13, 17 to 19, above 20) light nothing, and the
@@ -1279,34 +1279,34 @@ namespace vc32_GpibKybd
 			}
 			// ibstaERR is lit inside the block above, so both halves of the ERR row depend on the
 			// same bit.
-			if ((int)(Module1.ibsta & 0x8000)!=0) {ibstaERR1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x4000)!=0) {ibstaTIMO.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x4000)!=0) {ibstaTIMO1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x2000)!=0) {ibstaEND.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x2000)!=0) {ibstaEND1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x1000)!=0) {ibstaSRQI.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x1000)!=0) {ibstaSRQI1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x8000)!=0) {ibstaERR1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x4000)!=0) {ibstaTIMO.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x4000)!=0) {ibstaTIMO1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x2000)!=0) {ibstaEND.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x2000)!=0) {ibstaEND1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x1000)!=0) {ibstaSRQI.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x1000)!=0) {ibstaSRQI1.ForeColor=Color.Black;}
 			// Bits 0x200 and 0x400 have no label on the form and are not shown.
-			if ((int)(Module1.ibsta & 0x800)!=0) {ibstaRQS.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x800)!=0) {ibstaRQS1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x100)!=0) {ibstaCMPL.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x100)!=0) {ibstaCMPL1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x80)!=0) {ibstaLOK.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x80)!=0) {ibstaLOK1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x40)!=0) {ibstaRREM.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x40)!=0) {ibstaRREM1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x20)!=0) {ibstaCIC.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x20)!=0) {ibstaCIC1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x10)!=0) {ibstaATN.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x10)!=0) {ibstaATN1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x8)!=0) {ibstaTACS.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x8)!=0) {ibstaTACS1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x4)!=0) {ibstaLACS.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x4)!=0) {ibstaLACS1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x2)!=0) {ibstaDTAS.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x2)!=0) {ibstaDTAS1.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x1)!=0) {ibstaDCAS.ForeColor=Color.Black;}
-			if ((int)(Module1.ibsta & 0x1)!=0) {ibstaDCAS1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x800)!=0) {ibstaRQS.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x800)!=0) {ibstaRQS1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x100)!=0) {ibstaCMPL.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x100)!=0) {ibstaCMPL1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x80)!=0) {ibstaLOK.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x80)!=0) {ibstaLOK1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x40)!=0) {ibstaRREM.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x40)!=0) {ibstaRREM1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x20)!=0) {ibstaCIC.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x20)!=0) {ibstaCIC1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x10)!=0) {ibstaATN.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x10)!=0) {ibstaATN1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x8)!=0) {ibstaTACS.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x8)!=0) {ibstaTACS1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x4)!=0) {ibstaLACS.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x4)!=0) {ibstaLACS1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x2)!=0) {ibstaDTAS.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x2)!=0) {ibstaDTAS1.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x1)!=0) {ibstaDCAS.ForeColor=Color.Black;}
+			if ((Module1.ibsta & 0x1)!=0) {ibstaDCAS1.ForeColor=Color.Black;}
 		}
 		/// <summary>
 		/// Greys every ibsta and iberr label. The designer starts them as SystemColors.ControlDark,
@@ -1381,7 +1381,7 @@ namespace vc32_GpibKybd
 			// Module1.addr is the address stored by btnSet_Click, narrowed to short. If Set was
 			// never used, it is whatever Module1.addr holds at startup.
 			Module1.DevClear(0,(short)Module1.addr);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
   			txtResults.Text="Error with Device Clear";
 			} else {
 				txtResults.Text="Device Clear sent to device";
@@ -1394,7 +1394,7 @@ namespace vc32_GpibKybd
 			// Same board and address as Dev Clear. Only ibsta is checked for the result text, and
 			// the full breakdown comes from ErrorCheck.
 			Module1.Trigger(0,(short)Module1.addr);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending Trigger to device";
 			} else {
 				txtResults.Text="Trigger sent to device";
@@ -1439,7 +1439,7 @@ namespace vc32_GpibKybd
 		private void btnSendRST_Click(object sender, System.EventArgs e) {
 			reset();
 			Module1.Send(0,(short)Module1.addr,"*RST",4,Module1.DABend);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending *RST";
 			} else {
 				txtResults.Text="*RST sent to device";
@@ -1450,7 +1450,7 @@ namespace vc32_GpibKybd
 		private void btnSendCLS_Click(object sender, System.EventArgs e) {
 			reset();
 			Module1.Send(0,(short)Module1.addr,"*CLS",4,Module1.DABend);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending *CLS";
 			} else {
 				txtResults.Text="*CLS sent to device";
@@ -1462,7 +1462,7 @@ namespace vc32_GpibKybd
 			short stb;
 			reset();
 			Module1.ReadStatusByte(0,(short)Module1.addr,out stb);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Serial Poll";
 			} else {
 				txtResults.Text="Serial poll response for device = "+stb;
@@ -1480,7 +1480,7 @@ namespace vc32_GpibKybd
 			if (ckLF.Checked) cmd+="\n";
 			reset();
 			Module1.Send(0,(short)Module1.addr,cmd,cmd.Length,Module1.DABend);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Sending Command";
 			} else if (ckAuto.Checked && cmd.IndexOf('?')>=0) {
 				btnRead_Click(btnRead,e);
@@ -1494,7 +1494,7 @@ namespace vc32_GpibKybd
 			byte[] rd=new byte[256];
 			reset();
 			Module1.Receive(0,(short)Module1.addr,rd,rd.Length,Module1.STOPend);
-			if ((int)(Module1.ibsta & 0x8000)!=0) {
+			if ((Module1.ibsta & 0x8000)!=0) {
 				txtResults.Text="Error Reading";
 			} else {
 				txtResults.Text=System.Text.Encoding.ASCII.GetString(rd,0,Module1.ibcnt);
