@@ -19,9 +19,8 @@ namespace vc64_GpibKybd
         /// </summary>
         private void DisposeComponents()
         {
-            System.ComponentModel.Container container = components;
-            if (container != null)
-                container.Dispose();
+            if (components != null)
+                components.Dispose();
         }
 
         /// <summary>
@@ -833,12 +832,11 @@ namespace vc64_GpibKybd
             txtIberr.Text = Convert.ToString(*Module1.iberr);
             // Only the low 16 bits are tested. For example, 49408 (0xC100) lights ERR, TIMO and
             // CMPL together with their hex labels.
-            int num = *Module1.ibsta;
 
             // The error code is decoded only while the ERR bit (0x8000) is set, so a leftover
             // iberr value stays gray after a successful call. Codes with no matching label (8, 9,
             // 13, 17 to 19, above 20) light nothing.
-            if (((ushort)num & 32768) != 0)
+            if ((*Module1.ibsta & 32768) != 0)
             {
                 ibstaERR.ForeColor = System.Drawing.Color.Black;
                 if (*Module1.iberr == 0)
@@ -920,111 +918,111 @@ namespace vc64_GpibKybd
             }
             // Each status bit lights two labels, the name and its hex value. The ERR name label is
             // lit in the block above.
-            if (((ushort)num & 32768) != 0)
+            if ((*Module1.ibsta & 32768) != 0)
             {
                 ibstaERR1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 16384) != 0)
+            if ((*Module1.ibsta & 16384) != 0)
             {
                 ibstaTIMO.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 16384) != 0)
+            if ((*Module1.ibsta & 16384) != 0)
             {
                 ibstaTIMO1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 8192) != 0)
+            if ((*Module1.ibsta & 8192) != 0)
             {
                 ibstaEND.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 8192) != 0)
+            if ((*Module1.ibsta & 8192) != 0)
             {
                 ibstaEND1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 4096) != 0)
+            if ((*Module1.ibsta & 4096) != 0)
             {
                 ibstaSRQI.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 4096) != 0)
+            if ((*Module1.ibsta & 4096) != 0)
             {
                 ibstaSRQI1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 2048) != 0)
+            if ((*Module1.ibsta & 2048) != 0)
             {
                 ibstaRQS.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 2048) != 0)
+            if ((*Module1.ibsta & 2048) != 0)
             {
                 ibstaRQS1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 256) != 0)
+            if ((*Module1.ibsta & 256) != 0)
             {
                 ibstaCMPL.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 256) != 0)
+            if ((*Module1.ibsta & 256) != 0)
             {
                 ibstaCMPL1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 128) != 0)
+            if ((*Module1.ibsta & 128) != 0)
             {
                 ibstaLOK.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 128) != 0)
+            if ((*Module1.ibsta & 128) != 0)
             {
                 ibstaLOK1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 64) != 0)
+            if ((*Module1.ibsta & 64) != 0)
             {
                 ibstaRREM.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 64) != 0)
+            if ((*Module1.ibsta & 64) != 0)
             {
                 ibstaRREM1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 32) != 0)
+            if ((*Module1.ibsta & 32) != 0)
             {
                 ibstaCIC.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 32) != 0)
+            if ((*Module1.ibsta & 32) != 0)
             {
                 ibstaCIC1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 16) != 0)
+            if ((*Module1.ibsta & 16) != 0)
             {
                 ibstaATN.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 16) != 0)
+            if ((*Module1.ibsta & 16) != 0)
             {
                 ibstaATN1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 8) != 0)
+            if ((*Module1.ibsta & 8) != 0)
             {
                 ibstaTACS.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 8) != 0)
+            if ((*Module1.ibsta & 8) != 0)
             {
                 ibstaTACS1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 4) != 0)
+            if ((*Module1.ibsta & 4) != 0)
             {
                 ibstaLACS.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 4) != 0)
+            if ((*Module1.ibsta & 4) != 0)
             {
                 ibstaLACS1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 2) != 0)
+            if ((*Module1.ibsta & 2) != 0)
             {
                 ibstaDTAS.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 2) != 0)
+            if ((*Module1.ibsta & 2) != 0)
             {
                 ibstaDTAS1.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 1) != 0)
+            if ((*Module1.ibsta & 1) != 0)
             {
                 ibstaDCAS.ForeColor = System.Drawing.Color.Black;
             }
-            if (((ushort)num & 1) != 0)
+            if ((*Module1.ibsta & 1) != 0)
             {
                 ibstaDCAS1.ForeColor = System.Drawing.Color.Black;
             }
@@ -1285,7 +1283,7 @@ namespace vc64_GpibKybd
         /// When disposing, base.Dispose(true) runs in the finally block even if disposing the
         /// components throws. The return keeps base.Dispose(false) from running a second time.
         /// </summary>
-        protected override void Dispose([global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.U1)] bool disposing)
+        protected override void Dispose(bool disposing)
         {
             if (disposing)
             {
