@@ -39,63 +39,63 @@ Public Class Form1
         If (Ibstatus And &H8000) Then
             ibstaERR.ForeColor = Color.Black
             ibstaERR1.ForeColor = Color.Black
-            If (Iberror = 0) Then
+            If (Iberror = EDVR) Then
                 iberrEDVR.ForeColor = Color.Black
                 iberrEDVR1.ForeColor = Color.Black
             End If
-            If (Iberror = 1) Then
+            If (Iberror = ECIC) Then
                 iberrECIC.ForeColor = Color.Black
                 iberrECIC1.ForeColor = Color.Black
             End If
-            If (Iberror = 2) Then
+            If (Iberror = ENOL) Then
                 iberrENOL.ForeColor = Color.Black
                 iberrENOL1.ForeColor = Color.Black
             End If
-            If (Iberror = 3) Then
+            If (Iberror = EADR) Then
                 iberrEADR.ForeColor = Color.Black
                 iberrEADR1.ForeColor = Color.Black
             End If
-            If (Iberror = 4) Then
+            If (Iberror = EARG) Then
                 iberrEARG.ForeColor = Color.Black
                 iberrEARG1.ForeColor = Color.Black
             End If
-            If (Iberror = 5) Then
+            If (Iberror = ESAC) Then
                 iberrESAC.ForeColor = Color.Black
                 iberrESAC1.ForeColor = Color.Black
             End If
-            If (Iberror = 6) Then
+            If (Iberror = EABO) Then
                 iberrEABO.ForeColor = Color.Black
                 iberrEABO1.ForeColor = Color.Black
             End If
-            If (Iberror = 7) Then
+            If (Iberror = ENEB) Then
                 iberrENEB.ForeColor = Color.Black
                 iberrENEB1.ForeColor = Color.Black
             End If
-            If (Iberror = 10) Then
+            If (Iberror = EOIP) Then
                 iberrEOIP.ForeColor = Color.Black
                 iberrEOIP1.ForeColor = Color.Black
             End If
-            If (Iberror = 11) Then
+            If (Iberror = ECAP) Then
                 iberrECAP.ForeColor = Color.Black
                 iberrECAP1.ForeColor = Color.Black
             End If
-            If (Iberror = 12) Then
+            If (Iberror = EFSO) Then
                 iberrEFSO.ForeColor = Color.Black
                 iberrEFSO1.ForeColor = Color.Black
             End If
-            If (Iberror = 14) Then
+            If (Iberror = EBUS) Then
                 iberrEBUS.ForeColor = Color.Black
                 iberrEBUS1.ForeColor = Color.Black
             End If
-            If (Iberror = 15) Then
+            If (Iberror = ESTB) Then
                 iberrESTB.ForeColor = Color.Black
                 iberrESTB1.ForeColor = Color.Black
             End If
-            If (Iberror = 16) Then
+            If (Iberror = ESRQ) Then
                 iberrESRQ.ForeColor = Color.Black
                 iberrESRQ1.ForeColor = Color.Black
             End If
-            If (Iberror = 20) Then
+            If (Iberror = ETAB) Then
                 iberrETAB.ForeColor = Color.Black
                 iberrETAB1.ForeColor = Color.Black
             End If

@@ -65,63 +65,63 @@ Public Class Form1
             ibstaERR1.ForeColor = Color.Black
             ' Each listed iberr code lights exactly one pair. A code not listed here (8, 9, 13, 17
             ' to 19, above 20) lights none.
-            If MyError = 0 Then
+            If MyError = EDVR Then
                 iberrEDVR.ForeColor = Color.Black
                 iberrEDVR1.ForeColor = Color.Black
             End If
-            If MyError = 1 Then
+            If MyError = ECIC Then
                 iberrECIC.ForeColor = Color.Black
                 iberrECIC1.ForeColor = Color.Black
             End If
-            If MyError = 2 Then
+            If MyError = ENOL Then
                 iberrENOL.ForeColor = Color.Black
                 iberrENOL1.ForeColor = Color.Black
             End If
-            If MyError = 3 Then
+            If MyError = EADR Then
                 iberrEADR.ForeColor = Color.Black
                 iberrEADR1.ForeColor = Color.Black
             End If
-            If MyError = 4 Then
+            If MyError = EARG Then
                 iberrEARG.ForeColor = Color.Black
                 iberrEARG1.ForeColor = Color.Black
             End If
-            If MyError = 5 Then
+            If MyError = ESAC Then
                 iberrESAC.ForeColor = Color.Black
                 iberrESAC1.ForeColor = Color.Black
             End If
-            If MyError = 6 Then
+            If MyError = EABO Then
                 iberrEABO.ForeColor = Color.Black
                 iberrEABO1.ForeColor = Color.Black
             End If
-            If MyError = 7 Then
+            If MyError = ENEB Then
                 iberrENEB.ForeColor = Color.Black
                 iberrENEB1.ForeColor = Color.Black
             End If
-            If MyError = 10 Then
+            If MyError = EOIP Then
                 iberrEOIP.ForeColor = Color.Black
                 iberrEOIP1.ForeColor = Color.Black
             End If
-            If MyError = 11 Then
+            If MyError = ECAP Then
                 iberrECAP.ForeColor = Color.Black
                 iberrECAP1.ForeColor = Color.Black
             End If
-            If MyError = 12 Then
+            If MyError = EFSO Then
                 iberrEFSO.ForeColor = Color.Black
                 iberrEFSO1.ForeColor = Color.Black
             End If
-            If MyError = 14 Then
+            If MyError = EBUS Then
                 iberrEBUS.ForeColor = Color.Black
                 iberrEBUS1.ForeColor = Color.Black
             End If
-            If MyError = 15 Then
+            If MyError = ESTB Then
                 iberrESTB.ForeColor = Color.Black
                 iberrESTB1.ForeColor = Color.Black
             End If
-            If MyError = 16 Then
+            If MyError = ESRQ Then
                 iberrESRQ.ForeColor = Color.Black
                 iberrESRQ1.ForeColor = Color.Black
             End If
-            If MyError = 20 Then
+            If MyError = ETAB Then
                 iberrETAB.ForeColor = Color.Black
                 iberrETAB1.ForeColor = Color.Black
             End If

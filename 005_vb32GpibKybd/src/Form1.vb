@@ -48,68 +48,68 @@ Public Class Form1
             ibstaERR.ForeColor = Color.Black
             ibstaERR1.ForeColor = Color.Black
 
-            If Iberr_Value = 0 Then
+            If Iberr_Value = EDVR Then
                 iberrEDVR.ForeColor = Color.Black
                 iberrEDVR1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 1 Then
+            If Iberr_Value = ECIC Then
                 iberrECIC.ForeColor = Color.Black
                 iberrECIC1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 2 Then
+            If Iberr_Value = ENOL Then
                 iberrENOL.ForeColor = Color.Black
                 iberrENOL1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 3 Then
+            If Iberr_Value = EADR Then
                 iberrEADR.ForeColor = Color.Black
                 iberrEADR1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 4 Then
+            If Iberr_Value = EARG Then
                 iberrEARG.ForeColor = Color.Black
                 iberrEARG1.ForeColor = Color.Black
             End If
 
-            If Iberr_Value = 5 Then
+            If Iberr_Value = ESAC Then
                 iberrESAC.ForeColor = Color.Black
                 iberrESAC1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 6 Then
+            If Iberr_Value = EABO Then
                 iberrEABO.ForeColor = Color.Black
                 iberrEABO1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 7 Then
+            If Iberr_Value = ENEB Then
                 iberrENEB.ForeColor = Color.Black
                 iberrENEB1.ForeColor = Color.Black
             End If
 
-            If Iberr_Value = 10 Then
+            If Iberr_Value = EOIP Then
                 iberrEOIP.ForeColor = Color.Black
                 iberrEOIP1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 11 Then
+            If Iberr_Value = ECAP Then
                 iberrECAP.ForeColor = Color.Black
                 iberrECAP1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 12 Then
+            If Iberr_Value = EFSO Then
                 iberrEFSO.ForeColor = Color.Black
                 iberrEFSO1.ForeColor = Color.Black
             End If
 
 
-            If Iberr_Value = 14 Then
+            If Iberr_Value = EBUS Then
                 iberrEBUS.ForeColor = Color.Black
                 iberrEBUS1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 15 Then
+            If Iberr_Value = ESTB Then
                 iberrESTB.ForeColor = Color.Black
                 iberrESTB1.ForeColor = Color.Black
             End If
-            If Iberr_Value = 16 Then
+            If Iberr_Value = ESRQ Then
                 iberrESRQ.ForeColor = Color.Black
                 iberrESRQ1.ForeColor = Color.Black
             End If
 
-            If Iberr_Value = 20 Then
+            If Iberr_Value = ETAB Then
                 iberrETAB.ForeColor = Color.Black
                 iberrETAB1.ForeColor = Color.Black
             End If
