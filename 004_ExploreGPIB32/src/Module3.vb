@@ -27,8 +27,6 @@ Module Module3
     Msg = Msg &
     ",  GPIB32Funcs.ibsta = &H" & Hex(GPIB32Funcs.ibsta) & " <"
     Dim s As String = ""
-    Dim sta As Object = 0
-    sta = &H200
 
     ' Build ibsta information string.
 
@@ -40,9 +38,7 @@ Module Module3
     If (GPIB32Funcs.ibsta And &H1000) <> 0 Then s = s & "SRQI "
     If (GPIB32Funcs.ibsta And &H800) <> 0 Then s = s & "RQS "
     If (GPIB32Funcs.ibsta And &H400) <> 0 Then s = s & "SPOLL "
-    ' sta holds &H200 as an Object, so this And is late-bound, and any nonzero result counts as
-    ' True. This tests bit &H200 the same way as the lines around it.
-    If ((GPIB32Funcs.ibsta And sta)) Then s = s & "EVENT "
+    If (GPIB32Funcs.ibsta And &H200) <> 0 Then s = s & "EVENT "
     If (GPIB32Funcs.ibsta And &H100) <> 0 Then s = s & "CMPL "
     If (GPIB32Funcs.ibsta And &H80) <> 0 Then s = s & "LOK "
     If (GPIB32Funcs.ibsta And &H40) <> 0 Then s = s & "REM "
