@@ -591,7 +591,6 @@ FINI:
     ''' "" for success.
     ''' </summary>
     Private Sub InitCtlr(ByVal Name As String, ByVal BD As Integer)
-        BD = BD
         txtError.Text = ""
         txtError.Visible = False
         GPIB32Funcs.SendIFC(BD)
@@ -657,7 +656,6 @@ FINI:
                 addrlist(j) = j + 1
             Next
         End If
-        addrlist(29) = addrlist(29)
         ' -1 at index 30 ends the list passed to FindLstn.
         addrlist(30) = -1
         GPIB32Funcs.FindLstn(BD, addrlist, Devlist, MaxDevs)

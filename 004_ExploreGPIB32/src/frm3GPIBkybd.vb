@@ -901,12 +901,10 @@ lbl1:
         FoundFlg = 0
         Devlist(0) = -1
         bddev = BD
-        addr = addr
         psaddr = frm1Explore.psaddr
         Device = frm1Explore.psaddr
         txtAddr.Text = frm1Explore.psaddr
         frmCtlrAddr.Text = "GPIB" & Str(BD) & " Address"
-        dev = dev
         eos = 10
         txtCtlrAddr.Text = "0"
         Testnum = 100
