@@ -870,7 +870,7 @@ lbl1:
 
     '' ------------------------------------------------------------------------------------
 
-    Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frm3GPIBkybd_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         cmdSetCtlr.Enabled = False
         cmdSet.Enabled = False
         cmdSend.Enabled = False
