@@ -830,9 +830,7 @@ namespace vc64_GpibKybd
         {
             txtIbsta.Text = Convert.ToString(*Module1.ibsta);
             txtIberr.Text = Convert.ToString(*Module1.iberr);
-            // Only the low 16 bits are tested. For example, 49408 (0xC100) lights ERR, TIMO and
-            // CMPL together with their hex labels.
-
+            // For example, 49408 (0xC100) lights ERR, TIMO and CMPL together with their hex labels.
             // The error code is decoded only while the ERR bit (0x8000) is set, so a leftover
             // iberr value stays gray after a successful call. Codes with no matching label (8, 9,
             // 13, 17 to 19, above 20) light nothing.
